@@ -766,7 +766,7 @@ Module ModBids
             End With
 
         ElseIf ModVars.AbundanceDeclared(WhichBot) = True Then
-            ModVars.AbundanceTrumps(WhichBot) = True
+            ModVars.AbundanceDeclared(WhichBot) = True
             ModVars.BidMade(WhichBot) = True
             ModVars.Pass(WhichBot) = False
             ModVars.Trumps = Suits.NoSuit
@@ -780,7 +780,7 @@ Module ModBids
             With Table
                 If WhichBot = Players.West Then
                     .lblWname.Text = My.Settings.Wname
-                    FrmPlayerBidding.LblWestBid.Text = My.Settings.Wname & " bid Abundance Trumps."
+                    FrmPlayerBidding.LblWestBid.Text = My.Settings.Wname & " bid Abundance Declared."
                     .LblDetailsBidWinner.Text = My.Settings.Wname & " bid Abundance Declared."
 
                 ElseIf WhichBot = Players.North Then

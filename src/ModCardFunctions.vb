@@ -5,6 +5,44 @@
 ''' </summary>
 Module ModCardFunctions
 
+    ''' <summary>
+    ''' Gives each card its suit, value and short printable name from its index: each block of 13
+    ''' runs from Two up to Ace, in the suit order of Suits. Index 12 is the King of clubs, KC.
+    ''' </summary>
+    Public Sub NameCards()
+        Dim Ranks() As String = {"2", "3", "4", "5", "6", "7", "8", "9", "10", "J", "Q", "K", "A"}
+        Dim SuitLetters() As String = {"C", "D", "H", "S"}
+        For i As Short = 1 To 52
+            Cards(i).TheSuit = CType((i - 1) \ 13, Suits)
+            Cards(i).Value = CType((i - 1) Mod 13 + 2, ValueForPlaying)
+            Cards(i).CardName = Ranks((i - 1) Mod 13) & SuitLetters((i - 1) \ 13)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Swaps each card control's place in the stack with a random other one and brings it to the
+    ''' front, so the order on screen changes.
+    ''' </summary>
+    Public Sub PlayShuffle()
+        Dim Rng As New Random()
+        For i As Short = 1 To 52
+            Dim j As Integer = Rng.Next(1, 53)
+            Dim Spot As Point = TheCards(i).Location
+            TheCards(i).Location = TheCards(j).Location
+            TheCards(j).Location = Spot
+            TheCards(j).BringToFront()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Loads each card's face image, stored in My.Resources under its printable name.
+    ''' </summary>
+    Public Sub GetThePicCard()
+        For i As Short = 1 To 52
+            Cards(i).CardImage = CType(My.Resources.ResourceManager.GetObject(Cards(i).CardName), Image)
+        Next
+    End Sub
+
     Public Function CheckHasSuit(ByVal WhichBot As Players, ByVal WhichSuit As Suits) As Boolean
         For i As Short = 1 To 52
             If Cards(i).Position = WhichBot AndAlso Cards(i).TheSuit = WhichSuit Then Return True

@@ -219,6 +219,8 @@ Public Class Table
 
         ElseIf Dealer = Players.East Then
             Trumps = Suits.Spades
+            LblTrumps.Visible = True
+            LblTrumps.Text = "Spades"
             ImgTrumps.Image = My.Resources.spade
             ImgTrumps.Visible = True
         End If
