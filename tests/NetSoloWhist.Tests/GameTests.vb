@@ -1,0 +1,169 @@
+Imports NetSoloWhist
+
+Public Class GameTests
+
+    <Fact>
+    Public Sub F2DealsThirteenEachMovesTheDealAndPlaysTheHandToItsResult()
+        Ui.Run(Sub()
+                   ShowTable()
+                   Dim T As Table = TheTable()
+                   Dealer = Players.North
+                   Dim Before As Integer = Settings().PointsS + Settings().PointsW + Settings().PointsN + Settings().PointsE
+                   Dim Held(4) As Integer
+                   Dim Seen As Boolean = False
+                   Using S As New Seat With {.Bid = "RBAbunDeclared"}
+                       S.OnBidding = Sub()
+                                         If Seen Then Return
+                                         Seen = True
+                                         For i As Integer = 1 To 52
+                                             Held(Cards(i).Position) += 1
+                                         Next
+                                         Assert.Equal({13, 13, 13, 13, 0}, Held)
+                                         Assert.Equal(Players.East, Dealer)
+                                         Assert.Equal(Players.South, PlayerToStart)
+                                         Assert.True(T.DealerEast.Visible)
+                                         Assert.False(T.DealerSouth.Visible Or T.DealerWest.Visible Or T.DealerNorth.Visible)
+                                         Assert.Equal(Suits.Spades, Trumps)
+                                         Assert.Equal("Spades", T.LblTrumps.Text)
+                                         Assert.True(T.LblTrumps.Visible)
+                                     End Sub
+                       Raise(T.StatusArea, "OnKeyUp", New KeyEventArgs(Keys.F2))
+                   End Using
+                   Assert.True(Seen)
+                   Assert.False(GameStarted)
+                   Assert.Equal(13, TricksWon.Sum(Function(x) CInt(x)))
+                   Assert.Equal(Before, Settings().PointsS + Settings().PointsW + Settings().PointsN + Settings().PointsE)
+                   Assert.Contains(" with ", T.LblInfo.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AComputerSeatWithThirteenSpadesBidsAbundanceDeclared()
+        Ui.Run(Sub()
+                   ShowTable()
+                   LayOut(Players.West, Enumerable.Range(40, 13).ToArray())
+                   GetTheBids(Players.West)
+                   Assert.True(AbundanceDeclared(1))
+                   Assert.False(AbundanceTrumps(1))
+                   Assert.Equal(Players.West, Bidder)
+                   Assert.Equal(Suits.NoSuit, Trumps)
+                   Assert.Equal(Players.West, PlayerToStart)
+                   Assert.Contains("Abundance Declared", Bidding().LblWestBid.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SouthsBidIsRefusedUnderAnEqualBidAndAHigherOneWithdrawsTheRivals()
+        Ui.Run(Sub()
+                   ShowTable()
+                   LayOut(Players.South, 1, 2, 3)
+                   SoloBid(2) = True
+                   BidMade(2) = True
+                   Bidder = Players.North
+                   Using S As New Seat With {.Bid = "RBSolo"}
+                       Bidding().ShowDialog()
+                       Assert.Equal({"Higher Bid Made"}, S.Captions)
+                   End Using
+                   Assert.True(SoloBid(2))
+                   Assert.False(SoloBid(0))
+                   Assert.True(Pass(0))
+                   Assert.Equal(Players.North, Bidder)
+
+                   Using S As New Seat With {.Bid = "RBMisere"}
+                       Bidding().ShowDialog()
+                   End Using
+                   Assert.True(Misere(0))
+                   Assert.False(SoloBid(2))
+                   Assert.True(Pass(2))
+                   Assert.Equal(Players.South, Bidder)
+                   Assert.Equal(Suits.NoSuit, Trumps)
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Plays the last trick of a hand led by West, with South's solo standing, and returns the
+    ''' seat that won it.
+    ''' </summary>
+    Private Shared Function LastTrick(ByVal Trump As Suits, ByVal West As Short, ByVal North As Short, ByVal East As Short, ByVal South As Short) As Players
+        LayOut(Players.TheDeck)
+        SoloBid(0) = True
+        Bidder = Players.South
+        Trumps = Trump
+        PlayerToStart = Players.West
+        FirstCard = West : SecondCard = North : ThirdCard = East : FourthCard = South
+        For x As Integer = 0 To 3
+            TricksWon(x) = 3
+        Next
+        Using New Seat()
+            CheckWinnerOfTrick()
+        End Using
+        Dim Winner As Players = PlayerToStart
+        Assert.Equal(4, CInt(TricksWon(Winner)))
+        Return Winner
+    End Function
+
+    <Fact>
+    Public Sub TheTrickGoesToTheHighestTrumpElseTheHighestOfTheSuitLedAndItsWinnerLeads()
+        Ui.Run(Sub()
+                   ShowTable()
+                   ' KC led, AC, 2H, 3C with hearts trumps: East's small trump wins.
+                   Assert.Equal(Players.East, LastTrick(Suits.Hearts, 12, 13, 28, 2))
+                   ' 5C led, AC, AS, KC: the spade ace is neither trump nor the suit led.
+                   Assert.Equal(Players.North, LastTrick(Suits.Hearts, 4, 13, 52, 12))
+                   ' 5C led, AH, 9C, 2S with no trumps: only clubs count.
+                   Assert.Equal(Players.East, LastTrick(Suits.NoSuit, 4, 39, 8, 41))
+                   Assert.False(TheTable().CmdNextTrick.Visible)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SouthMustFollowSuit()
+        Ui.Run(Sub()
+                   ShowTable()
+                   LayOut(Players.South, 2, 30)
+                   PlayerToStart = Players.West
+                   FirstCard = 12 : SecondCard = 13 : ThirdCard = 14 : FourthCard = -1
+                   PlayersTurn = True
+                   ClickCard(30)
+                   Assert.Contains("must follow suit", TheTable().LblInfo.Text)
+                   Assert.Equal(Players.South, Cards(30).Position)
+                   Assert.Equal(-1S, FourthCard)
+                   ClickCard(2)
+                   Assert.Equal(2S, FourthCard)
+                   Assert.True(Cards(2).CardPlayed)
+                   Assert.NotEqual(Players.South, Cards(2).Position)
+                   Assert.True(TheTable().SouthPlayed.Visible)
+                   Assert.True(ActionCompleted)
+                   PlayersTurn = False
+                   ActionCompleted = False
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AMadeContractPaysTheBidderAndALostOnePaysTheOthers()
+        Ui.Run(Sub()
+                   ShowTable()
+                   Dim Points = Function() {Settings().PointsS, Settings().PointsW, Settings().PointsN, Settings().PointsE}
+                   Dim Start() As Integer = Points()
+                   LayOut(Players.TheDeck)
+                   SoloBid(1) = True
+                   Bidder = Players.West
+                   TricksWon = {2, 5, 3, 3}
+                   EndOfHand()
+                   Assert.Equal({Start(0) - 1, Start(1) + 3, Start(2) - 1, Start(3) - 1}, Points())
+                   Assert.Contains("made Solo with 5 tricks", TheTable().LblInfo.Text)
+
+                   LayOut(Players.TheDeck)
+                   Misere(2) = True
+                   Bidder = Players.North
+                   TricksWon = {4, 4, 1, 4}
+                   EndOfHand()
+                   Assert.Equal({Start(0) + 1, Start(1) + 5, Start(2) - 7, Start(3) + 1}, Points())
+                   Assert.Equal(Settings().PointsN & "", TheTable().LblNUnits.Text.Split(" "c).Last())
+                   Assert.False(GameStarted)
+                   Settings().Reload()
+                   Assert.Equal({Start(0) + 1, Start(1) + 5, Start(2) - 7, Start(3) + 1}, Points())
+               End Sub)
+    End Sub
+
+End Class
