@@ -1096,9 +1096,8 @@ DoItAgain:
 
     End Sub
     Private Sub ExitToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles ExitToolStripMenuItem1.Click
+        ' Closing asks for confirmation in Table_FormClosing, which ends the program on Yes.
         Me.Close()
-        Application.Exit()
-        End
     End Sub
     Private Sub NewGameToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles NewGameToolStripMenuItem1.Click
         Dim ResultAnswer As DialogResult
