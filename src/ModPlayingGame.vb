@@ -36,7 +36,6 @@ Module ModPlayingGame
             .NorthPlayed.Visible = False
             .EastPlayed.Visible = False
             .CmdNextTrick.Visible = False
-            .LblDetailsBidWinner.Text = ""
             Dealer = CType((Dealer + 1) Mod 4, Players)
             .DealerSouth.Visible = (Dealer = Players.South)
             .DealerWest.Visible = (Dealer = Players.West)
@@ -100,6 +99,7 @@ Module ModPlayingGame
         Next
         Dim Winner As Players = CType((PlayerToStart + Place) Mod 4, Players)
         TricksWon(Winner) += CByte(1)
+        ' The goulash deal is over once a trick has been played.
         Goulash = False
         Table.LblInfo.Text = SeatName(Winner) & " wins the trick. Press Carry On."
         Table.UpdateStatus(SeatName(Winner) & " wins the trick.")

@@ -38,6 +38,41 @@ Public Class GameTests
     End Sub
 
     <Fact>
+    Public Sub WhenAllFourPassTheHandIsDealtAgainAsAGoulash()
+        Ui.Run(Sub()
+                   ShowTable()
+                   ' No ace or king, 4-3-3-3, and a heart above six: each computer seat passes.
+                   Dim Hands()() As Integer = {
+                       New Integer() {1, 2, 3, 4, 14, 15, 16, 34, 27, 28, 40, 41, 42},
+                       New Integer() {5, 6, 7, 8, 17, 18, 19, 35, 29, 30, 43, 44, 45},
+                       New Integer() {9, 10, 11, 20, 21, 22, 23, 36, 31, 32, 46, 47, 48}}
+                   LayOut(Players.South, 12, 13, 24, 25, 26, 33, 37, 38, 39, 49, 50, 51, 52)
+                   For Seat As Integer = 0 To 2
+                       For Each i As Integer In Hands(Seat)
+                           Cards(i).Position = CType(Seat + 1, Players)
+                       Next
+                   Next
+                   Dealer = Players.South
+                   PlayerToStart = Players.West
+                   Dim Rounds As Integer = 0
+                   Using S As New Seat()
+                       S.OnBidding = Sub()
+                                         Rounds += 1
+                                         If Rounds <> 2 Then Return
+                                         Assert.True(Goulash)
+                                         Assert.Equal(Players.West, Dealer)
+                                         Assert.Equal(0, Enumerable.Range(1, 52).Count(Function(i) Cards(i).Position = Players.TheDeck))
+                                         S.Bid = "RBAbunDeclared"
+                                     End Sub
+                       Bids()
+                   End Using
+                   Assert.Equal(2, Rounds)
+                   Assert.False(Goulash)
+                   Assert.Equal(13, TricksWon.Sum(Function(x) CInt(x)))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AComputerSeatWithThirteenSpadesBidsAbundanceDeclared()
         Ui.Run(Sub()
                    ShowTable()
