@@ -95,6 +95,7 @@ Partial Class Table
         'NewGameToolStripMenuItem1
         '
         Me.NewGameToolStripMenuItem1.Name = "NewGameToolStripMenuItem1"
+        Me.NewGameToolStripMenuItem1.ShortcutKeys = System.Windows.Forms.Keys.F2
         Me.NewGameToolStripMenuItem1.Size = New System.Drawing.Size(151, 22)
         Me.NewGameToolStripMenuItem1.Text = "New Game"
         '

@@ -1,14 +1,6 @@
 Option Explicit On
 Public Class Table
 
-    Private Sub StatusArea_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles StatusArea.KeyUp
-        ' F2 here starts a game directly, without the confirmation that the New Game menu item
-        ' asks for during a game.
-        If e.KeyCode = Keys.F2 Then
-            PlayTheGame()
-        End If
-    End Sub
-
     ''' <summary>
     ''' Lays East's cards in a column at x 580, 22 pixels apart from y 83. A full hand of 13 ends at
     ''' y 83 + 12 * 22 = 347.

@@ -27,7 +27,9 @@ Public Class GameTests
                                          Assert.Equal("Spades", T.LblTrumps.Text)
                                          Assert.True(T.LblTrumps.Visible)
                                      End Sub
-                       Raise(T.StatusArea, "OnKeyUp", New KeyEventArgs(Keys.F2))
+                       ' F2 is Play > New Game's shortcut key.
+                       Assert.Equal(Keys.F2, T.NewGameToolStripMenuItem1.ShortcutKeys)
+                       T.NewGameToolStripMenuItem1.PerformClick()
                    End Using
                    Assert.True(Seen)
                    Assert.False(GameStarted)
