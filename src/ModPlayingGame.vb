@@ -54,8 +54,10 @@ Module ModPlayingGame
     ''' </summary>
     Public Sub PlayEm(ByVal Who As Players, ByVal Slot As Byte)
         Dim C As Short = Choose(Slot, FirstCard, SecondCard, ThirdCard, FourthCard)
-        ' A played card goes back to the deck; the next deal stacks it again.
+        ' South's turn ends with the card, so a second click in the pause below plays nothing.
+        If Who = Players.South Then PlayersTurn = False
         Cards(C).CardPlayed = True
+        ' A played card goes back to the deck; the next deal stacks it again.
         Cards(C).Position = Players.TheDeck
         TheCards(C).Visible = False
         If Who = Bidder Then BiddersCard = C

@@ -171,7 +171,8 @@ Public Class GameTests
                    Assert.NotEqual(Players.South, Cards(2).Position)
                    Assert.True(TheTable().SouthPlayed.Visible)
                    Assert.True(ActionCompleted)
-                   PlayersTurn = False
+                   ClickCard(30)
+                   Assert.Equal(Players.South, Cards(30).Position)
                    ActionCompleted = False
                End Sub)
     End Sub
