@@ -31,10 +31,9 @@ Module ModPlayingGame
             Cards(V).CardPlayed = False
         Next
         With Table
-            .SouthPlayed.Visible = False
-            .WestPlayed.Visible = False
-            .NorthPlayed.Visible = False
-            .EastPlayed.Visible = False
+            For x As Integer = 0 To 3
+                PlayedLabel(CType(x, Players)).Visible = False
+            Next
             .CmdNextTrick.Visible = False
             Dealer = CType((Dealer + 1) Mod 4, Players)
             .DealerSouth.Visible = (Dealer = Players.South)
@@ -108,10 +107,9 @@ Module ModPlayingGame
         Table.CmdNextTrick.Visible = True
         Table.CmdNextTrick.BringToFront()
         DoEventAction()
-        Table.SouthPlayed.Visible = False
-        Table.WestPlayed.Visible = False
-        Table.NorthPlayed.Visible = False
-        Table.EastPlayed.Visible = False
+        For x As Integer = 0 To 3
+            PlayedLabel(CType(x, Players)).Visible = False
+        Next
         PlayerToStart = Winner
         If TricksWon(0) + TricksWon(1) + TricksWon(2) + TricksWon(3) = 13 Then
             EndOfHand()
