@@ -8,9 +8,9 @@ Module ModPlayingGame
     Public TricksWon(3) As Byte
 
     ''' <summary>
-    ''' Starts a hand: clears the bids and the tricks, puts every card back in the deck, passes the
-    ''' deal to the next seat clockwise and deals. Goulash, set by Bids after an all-pass, makes the
-    ''' deal a goulash.
+    ''' Starts a hand: clears the bids and the tricks, puts every card back in the deck and lays it
+    ''' out face down, passes the deal to the next seat clockwise and deals. Goulash, set by Bids
+    ''' after an all-pass, makes the deal a goulash.
     ''' </summary>
     Public Sub PlayTheGame()
         GameStarted = True
@@ -43,6 +43,7 @@ Module ModPlayingGame
             PlayerToStart = CType((Dealer + 1) Mod 4, Players)
             .StatusArea.Clear()
             PrintUnits()
+            .SortDeck()
             .DealTheCards()
         End With
     End Sub

@@ -22,7 +22,7 @@ Public Class Table
     ''' one pixel down and right per card. Later cards are brought to the front, so the highest
     ''' index lies on top.
     ''' </summary>
-    Private Sub SortDeck()
+    Friend Sub SortDeck()
         Dim V As Integer
         Dim PosX, PosY As Short
         PosX = 370

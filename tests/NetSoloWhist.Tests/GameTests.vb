@@ -19,6 +19,7 @@ Public Class GameTests
                                              Held(Cards(i).Position) += 1
                                          Next
                                          Assert.Equal({13, 13, 13, 13, 0}, Held)
+                                         Assert.All(TheCards.Skip(1), Sub(c) Assert.True(c.Visible))
                                          Assert.Equal(Players.East, Dealer)
                                          Assert.Equal(Players.South, PlayerToStart)
                                          Assert.True(T.DealerEast.Visible)
@@ -27,6 +28,10 @@ Public Class GameTests
                                          Assert.Equal("Spades", T.LblTrumps.Text)
                                          Assert.True(T.LblTrumps.Visible)
                                      End Sub
+                       ' The last hand's cards are hidden, as PlayEm leaves them.
+                       For i As Integer = 1 To 52
+                           TheCards(i).Visible = False
+                       Next
                        ' F2 is Play > New Game's shortcut key.
                        Assert.Equal(Keys.F2, T.NewGameToolStripMenuItem1.ShortcutKeys)
                        T.NewGameToolStripMenuItem1.PerformClick()
