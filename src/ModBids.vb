@@ -1347,13 +1347,19 @@ Module ModBids
 
         ' Every kind of misère is played with the losing strategies, and all other contracts with
         ' the winning ones.
-        If ModVars.Misere(0) Or ModVars.Misere(1) Or ModVars.Misere(2) Or ModVars.Misere(3) Or ModVars.MisereOpen(0) _
-            Or ModVars.MisereOpen(1) Or ModVars.MisereOpen(2) Or ModVars.MisereOpen(3) Then PlayTrick(ModVars.PlayerToStart, False) _
-        Else PlayTrick(ModVars.PlayerToStart, True)
+        PlayTrick(ModVars.PlayerToStart, Not MisereContract())
 
         ModVars.DelayMS = 125
 
     End Sub
+
+    ''' <summary>
+    ''' True when a seat's contract is a misère of either kind.
+    ''' </summary>
+    Public Function MisereContract() As Boolean
+        Return ModVars.Misere(0) Or ModVars.Misere(1) Or ModVars.Misere(2) Or ModVars.Misere(3) Or ModVars.MisereOpen(0) _
+            Or ModVars.MisereOpen(1) Or ModVars.MisereOpen(2) Or ModVars.MisereOpen(3)
+    End Function
 
     ''' <summary>
     ''' TurntoPlay from 1 to 4 picks the misère strategy for that place in the trick. Any other

@@ -116,11 +116,7 @@ Module ModPlayingGame
             EndOfHand()
         Else
             ' Every kind of misère is played with the losing strategies, as Bids chooses.
-            Dim AnyMisere As Boolean = False
-            For x As Integer = 0 To 3
-                If Misere(x) Or MisereOpen(x) Then AnyMisere = True
-            Next
-            PlayTrick(PlayerToStart, Not AnyMisere)
+            PlayTrick(PlayerToStart, Not MisereContract())
         End If
     End Sub
 

@@ -997,17 +997,7 @@ DoItAgain:
             ' The offer item starts disabled in the designer and is enabled only here.
             SpecialAfterRegistrationOfferToolStripMenuItem.Enabled = True
         End If
-        LbNName.Text = My.Settings.NName
-        LblEName.Text = My.Settings.Ename
-        LblSname.Text = My.Settings.Sname
-        lblWname.Text = My.Settings.Wname
-        LblNUnits.Text = My.Settings.NName & ": " & My.Settings.PointsN
-        LblWUnits.Text = My.Settings.Wname & ": " & My.Settings.PointsW
-        LblEUnits.Text = My.Settings.Ename & ": " & My.Settings.PointsE
-        LblSUnits.Text = My.Settings.Sname & ": " & My.Settings.PointsS
-        FrmPlayerBidding.LblEastBid.Text = My.Settings.Ename
-        FrmPlayerBidding.LblWestBid.Text = My.Settings.Wname
-        FrmPlayerBidding.LblNorthBid.Text = My.Settings.NName
+        PrintUnits()
         StatusArea.Clear()
         'Allocate printable names to numerically valued cards.
         NameCards()
