@@ -298,6 +298,7 @@ Public Class FrmPlayerBidding
             If Misere(1) = True Or Misere(2) = True Or Misere(3) = True Then RemoveMisereBid()
             If AbundanceOpen(1) = True Or AbundanceOpen(2) = True Or AbundanceOpen(3) = True Then RemoveAOBid()
             If AbundanceTrumps(1) = True Or AbundanceTrumps(2) = True Or AbundanceTrumps(3) = True Then RemoveATBid()
+            If MisereOpen(1) = True Or MisereOpen(2) = True Or MisereOpen(3) = True Then RemoveMOBid()
             Me.Close()
             Table.Show()
             Table.BringToFront()

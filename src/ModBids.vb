@@ -141,6 +141,33 @@ Module ModBids
     End Sub
 
     ''' <summary>
+    ''' Same rule as RemoveSoloBid, for misère open.
+    ''' </summary>
+    Public Sub RemoveMOBid()
+
+        Dim x As Byte
+        For x = 0 To 3
+            If ModVars.BidMade(x) And ModVars.MisereOpen(x) Then
+
+                ModVars.MisereOpen(x) = False
+                ModVars.BidMade(x) = False
+                ModVars.Pass(x) = True
+
+                If x = 1 Then ' West
+                    Table.lblWname.Text = My.Settings.Wname & " 's Bid Beaten."
+                    Exit For
+                ElseIf x = 2 Then 'North
+                    Table.LbNName.Text = My.Settings.NName & " 's Bid Beaten."
+                    Exit For
+                ElseIf x = 3 Then 'East
+                    Table.LblEName.Text = My.Settings.Ename & " 's Bid Beaten."
+                    Exit For
+                End If
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Returns True only when all four index blocks are flagged as fit for misère. An empty block
     ''' is always flagged. A later check runs only while the flag is still False, so with ten or
     ''' more cards a failed check at seven falls back to the looser one at ten. No check covers five
@@ -179,7 +206,7 @@ Module ModBids
             For x = 13 To 1 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If clubs = 2 Then
-                        If ModVars.Cards(x).Value <= 5 Then
+                        If ModVars.Cards(x).Value > 5 Then
                             BotsClubs = False
                         Else
                             BotsClubs = True
@@ -1253,7 +1280,7 @@ Module ModBids
             ModVars.BidWinner = Players.West
         ElseIf ModVars.MisereOpen(2) Then
             ModVars.BidWinner = Players.North
-        ElseIf ModVars.AbundanceDeclared(3) Then
+        ElseIf ModVars.MisereOpen(3) Then
             ModVars.BidWinner = Players.East
         End If
 

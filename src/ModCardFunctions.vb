@@ -589,7 +589,7 @@ Module ModCardFunctions
     End Function
 
     ''' <summary>
-    ''' This returns True when the second card is lower in the shared suit.
+    ''' This returns True when the third card is lower in the shared suit, or when the suits differ.
     ''' </summary>
     Public Function ThirdBeatsSecondLose() As Boolean
         If Cards(SecondCard).TheSuit = Cards(ThirdCard).TheSuit Then
@@ -598,7 +598,7 @@ Module ModCardFunctions
             Else
                 Return False
             End If
-        ElseIf Cards(SecondCard).TheSuit <> Cards(FirstCard).TheSuit Then
+        ElseIf Cards(ThirdCard).TheSuit <> Cards(SecondCard).TheSuit Then
             Return True
         End If
     End Function
@@ -618,14 +618,17 @@ Module ModCardFunctions
         End If
     End Function
 
+    ''' <summary>
+    ''' True when the second card is lower than the third in the same suit, or when the suits differ.
+    ''' </summary>
     Public Function SecondBeatsThirdLose() As Boolean
-        If Cards(FirstCard).TheSuit = Cards(SecondCard).TheSuit Then
+        If Cards(SecondCard).TheSuit = Cards(ThirdCard).TheSuit Then
             If Cards(SecondCard).Value < Cards(ThirdCard).Value Then
                 Return True
             Else
                 Return False
             End If
-        ElseIf Cards(ThirdCard).TheSuit <> Cards(FirstCard).TheSuit Then
+        ElseIf Cards(ThirdCard).TheSuit <> Cards(SecondCard).TheSuit Then
             Return True
         End If
     End Function
@@ -673,12 +676,11 @@ Module ModCardFunctions
     End Function
 
     ''' <summary>
-    ''' When all three cards share a suit, the higher value between the second and third cards
-    ''' decides the result. Equal values fall through to the trump tests.
+    ''' When the second and third cards share a suit, the higher value decides the result. Equal
+    ''' values fall through to the trump tests.
     ''' </summary>
     Public Function SecondBeatsThird() As Boolean
-        If Cards(FirstCard).TheSuit = Cards(SecondCard).TheSuit And _
-            Cards(ThirdCard).TheSuit = Cards(SecondCard).TheSuit Then
+        If Cards(ThirdCard).TheSuit = Cards(SecondCard).TheSuit Then
             If Cards(SecondCard).Value > Cards(ThirdCard).Value Then
                 Return True
             ElseIf Cards(SecondCard).Value < Cards(ThirdCard).Value Then
@@ -697,6 +699,8 @@ Module ModCardFunctions
             Cards(ThirdCard).TheSuit = Trumps Then
             Return False
         End If
+        ' The second card followed the lead and the third neither followed nor trumped.
+        If Cards(SecondCard).TheSuit = Cards(FirstCard).TheSuit And Cards(ThirdCard).TheSuit <> Trumps Then Return True
         If Cards(FirstCard).TheSuit = Cards(SecondCard).TheSuit And _
             Cards(ThirdCard).TheSuit = Cards(SecondCard).TheSuit Then
             If Cards(SecondCard).Value < Cards(ThirdCard).Value Then Return False

@@ -336,9 +336,10 @@ Module ModSratagies
                     If Cards(I).Position = WhichBot Then
                         If Cards(I).TheSuit = Cards(FirstCard).TheSuit Then
                             ' A card qualifies when it is below at least one of the three cards
-                            ' already played, not below all of them, and suits are not compared
-                            ' here. With 9, 5 and Q played, a held 7 qualifies because 7 < 9.
-                            If Cards(I).Value < Cards(FirstCard).Value Or Cards(I).Value < Cards(SecondCard).Value Or Cards(I).Value < Cards(ThirdCard).Value Then
+                            ' already played in the led suit, not below all of them; a discard of
+                            ' another suit does not count. With 9, 5 and Q played, a held 7
+                            ' qualifies because 7 < 9.
+                            If Cards(I).Value < Cards(FirstCard).Value Or (Cards(SecondCard).TheSuit = Cards(FirstCard).TheSuit And Cards(I).Value < Cards(SecondCard).Value) Or (Cards(ThirdCard).TheSuit = Cards(FirstCard).TheSuit And Cards(I).Value < Cards(ThirdCard).Value) Then
                                 FourthCard = I
                                 PlayEm(WhichBot, 4)
                                 Exit Sub
@@ -432,6 +433,12 @@ Module ModSratagies
                                 End If
                             End If
                         Next
+                    End If
+                    ' Only one of the two tests above matched, so the bidder is already beaten.
+                    FourthCard = CShort(GetHighestCardSuit(WhichBot, Cards(FirstCard).TheSuit))
+                    If FourthCard > 0 Then
+                        PlayEm(WhichBot, 4)
+                        Exit Sub
                     End If
                 End If
                 If Bidder = PlayingThird Then
@@ -611,8 +618,9 @@ Module ModSratagies
     ''' </summary>
     Sub StrategyThirdCardBidder(ByVal Who As Players)
         If CheckHasSuit(Who, Cards(FirstCard).TheSuit) Then
-            ' An ace already in the trick cannot be beaten in suit, so the bidder plays low.
-            If Cards(FirstCard).Value = ValueForPlaying.Ace Or Cards(SecondCard).Value = ValueForPlaying.Ace Then
+            ' An ace of the led suit or of trumps already in the trick cannot be beaten in suit, so
+            ' the bidder plays low.
+            If Cards(FirstCard).Value = ValueForPlaying.Ace Or (Cards(SecondCard).Value = ValueForPlaying.Ace And (Cards(SecondCard).TheSuit = Cards(FirstCard).TheSuit Or Cards(SecondCard).TheSuit = Trumps)) Then
                 ThirdCard = GetLowestCardSuit(Who, Cards(FirstCard).TheSuit)
                 If ThirdCard > 0 Then
                     PlayEm(Who, 3)
@@ -782,7 +790,8 @@ Module ModSratagies
                     End If
                 End If
             End If
-            If Not FirstBeatsSecond() Then
+            ' With the bidder still to play, a defender's card leads the trick, so the defender plays low.
+            If Bidder = PlayingFourth And Not FirstBeatsSecond() Then
                 ThirdCard = GetLowestCardSuit(Who, Cards(FirstCard).TheSuit)
                 If ThirdCard > 0 Then
                     PlayEm(Who, 3)
@@ -887,8 +896,9 @@ Module ModSratagies
     ''' </summary>
     Sub StrategyFourthCardBidder(ByVal Who As Players)
         If CheckHasSuit(Who, Cards(FirstCard).TheSuit) Then
-            ' An ace in the trick cannot be beaten in suit, so the bidder plays low.
-            If Cards(FirstCard).Value = ValueForPlaying.Ace Or Cards(SecondCard).Value = ValueForPlaying.Ace Or Cards(ThirdCard).Value = ValueForPlaying.Ace Then
+            ' An ace of the led suit or of trumps in the trick cannot be beaten in suit, so the
+            ' bidder plays low.
+            If Cards(FirstCard).Value = ValueForPlaying.Ace Or (Cards(SecondCard).Value = ValueForPlaying.Ace And (Cards(SecondCard).TheSuit = Cards(FirstCard).TheSuit Or Cards(SecondCard).TheSuit = Trumps)) Or (Cards(ThirdCard).Value = ValueForPlaying.Ace And (Cards(ThirdCard).TheSuit = Cards(FirstCard).TheSuit Or Cards(ThirdCard).TheSuit = Trumps)) Then
                 FourthCard = GetLowestCardSuit(Who, Cards(FirstCard).TheSuit)
                 If FourthCard > 0 Then
                     PlayEm(Who, 4)
@@ -950,6 +960,13 @@ Module ModSratagies
                 If Cards(SecondCard).TheSuit <> Trumps And Cards(FirstCard).TheSuit <> Trumps Then
                     If Cards(FirstCard).Value > Cards(ThirdCard).Value Then
                         FourthCard = GetCardBeatPrevious(Who, FirstCard, Cards(FirstCard).TheSuit)
+                        If FourthCard > 0 Then
+                            PlayEm(Who, 4)
+                            Exit Sub
+                        End If
+                    End If
+                    If Cards(ThirdCard).Value > Cards(FirstCard).Value Then
+                        FourthCard = GetCardBeatPrevious(Who, ThirdCard, Cards(FirstCard).TheSuit)
                         If FourthCard > 0 Then
                             PlayEm(Who, 4)
                             Exit Sub
@@ -1023,8 +1040,9 @@ Module ModSratagies
     ''' </summary>
     Sub StrategyFourthCardDefender(ByVal Who As Players)
         If CheckHasSuit(Who, Cards(FirstCard).TheSuit) Then
-            ' An ace in the trick cannot be beaten in suit, so the defender plays low.
-            If Cards(FirstCard).Value = ValueForPlaying.Ace Or Cards(SecondCard).Value = ValueForPlaying.Ace Or Cards(ThirdCard).Value = ValueForPlaying.Ace Then
+            ' An ace of the led suit or of trumps in the trick cannot be beaten in suit, so the
+            ' defender plays low.
+            If Cards(FirstCard).Value = ValueForPlaying.Ace Or (Cards(SecondCard).Value = ValueForPlaying.Ace And (Cards(SecondCard).TheSuit = Cards(FirstCard).TheSuit Or Cards(SecondCard).TheSuit = Trumps)) Or (Cards(ThirdCard).Value = ValueForPlaying.Ace And (Cards(ThirdCard).TheSuit = Cards(FirstCard).TheSuit Or Cards(ThirdCard).TheSuit = Trumps)) Then
                 FourthCard = GetLowestCardSuit(Who, Cards(FirstCard).TheSuit)
                 If FourthCard > 0 Then
                     PlayEm(Who, 4)

@@ -80,7 +80,7 @@ Public Class GameTests
     End Sub
 
     <Fact>
-    Public Sub AComputerSeatWithThirteenSpadesBidsAbundanceDeclared()
+    Public Sub AComputerSeatBidsAbundanceDeclaredOnThirteenSpadesAndMisereOnLowCards()
         Ui.Run(Sub()
                    ShowTable()
                    LayOut(Players.West, Enumerable.Range(40, 13).ToArray())
@@ -91,6 +91,11 @@ Public Class GameTests
                    Assert.Equal(Suits.NoSuit, Trumps)
                    Assert.Equal(Players.West, PlayerToStart)
                    Assert.Contains("Abundance Declared", Bidding().LblWestBid.Text)
+
+                   ' 3C 2C, 4D 3D 2D, 5H-2H, 5S-2S: low in every suit.
+                   LayOut(Players.West, 1, 2, 14, 15, 16, 27, 28, 29, 30, 40, 41, 42, 43)
+                   GetTheBids(Players.West)
+                   Assert.True(Misere(1))
                End Sub)
     End Sub
 
@@ -119,6 +124,16 @@ Public Class GameTests
                    Assert.True(Pass(2))
                    Assert.Equal(Players.South, Bidder)
                    Assert.Equal(Suits.NoSuit, Trumps)
+
+                   LayOut(Players.South, 1, 2, 3)
+                   MisereOpen(2) = True
+                   BidMade(2) = True
+                   Using S As New Seat With {.Bid = "RBAbunDeclared"}
+                       Bidding().ShowDialog()
+                   End Using
+                   Assert.True(AbundanceDeclared(0))
+                   Assert.False(MisereOpen(2))
+                   Assert.True(Pass(2))
                End Sub)
     End Sub
 
@@ -155,6 +170,57 @@ Public Class GameTests
                    ' 5C led, AH, 9C, 2S with no trumps: only clubs count.
                    Assert.Equal(Players.East, LastTrick(Suits.NoSuit, 4, 39, 8, 41))
                    Assert.False(TheTable().CmdNextTrick.Visible)
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Deals Hand to the next seat of a trick South led with the cards in Trick, and returns the
+    ''' card that seat plays under a contract to win, with hearts trumps, or under a misère.
+    ''' </summary>
+    Private Shared Function CardPlayedBy(ByVal Win As Boolean, ByVal TheBidder As Players, ByVal Hand() As Integer, ParamArray Trick() As Integer) As Short
+        Dim Who As Players = CType(Trick.Length, Players)
+        LayOut(Who, Hand)
+        Bidder = TheBidder
+        Trumps = If(Win, Suits.Hearts, Suits.NoSuit)
+        PlayerToStart = Players.South
+        PlayingFirst = Players.South : PlayingSecond = Players.West : PlayingThird = Players.North : PlayingFourth = Players.East
+        Dim Slots() As Short = {-1, -1, -1, -1}
+        Array.Copy(Trick.Select(Function(c) CShort(c)).ToArray(), Slots, Trick.Length)
+        FirstCard = Slots(0) : SecondCard = Slots(1) : ThirdCard = Slots(2) : FourthCard = -1
+        If TheBidder < Trick.Length Then BiddersCard = Slots(TheBidder)
+        If Win Then PlayCardWin(Who, CByte(Trick.Length + 1)) Else PlayCardLose(Who, CByte(Trick.Length + 1))
+        Return Choose(Trick.Length + 1, FirstCard, SecondCard, ThirdCard, FourthCard)
+    End Function
+
+    <Fact>
+    Public Sub InAContractToWinTheComputerSeatsBeatTheCardThatIsWinning()
+        Ui.Run(Sub()
+                   ShowTable()
+                   ' 5C led, West bids and is winning with 10C: North beats it with QC, not 2C.
+                   Assert.Equal(11S, CardPlayedBy(True, Players.West, {1, 11}, 4, 9))
+                   ' West discards AD: North, the bidder, can still win with KC.
+                   Assert.Equal(12S, CardPlayedBy(True, Players.North, {1, 12}, 4, 26))
+                   ' West discards AD and North's 10C is over the lead: East, the bidder, beats it.
+                   Assert.Equal(11S, CardPlayedBy(True, Players.East, {1, 11}, 4, 26, 9))
+                   ' As a defender, East beats North's 10C the same way.
+                   Assert.Equal(11S, CardPlayedBy(True, Players.North, {1, 11}, 4, 26, 9))
+                   ' West ruffs with QH over North's 3H: East, void in clubs, keeps its trump.
+                   Assert.Equal(14S, CardPlayedBy(True, Players.North, {14, 30}, 4, 37, 28))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub InAMisereTheBidderPlaysUnderAndTheDefendersLeaveItsCardOnTop()
+        Ui.Run(Sub()
+                   ShowTable()
+                   ' 5C led, West discards AD, North 3C: East, the bidder, plays 4C, not 10C.
+                   Assert.Equal(3S, CardPlayedBy(False, Players.East, {3, 9}, 4, 26, 2))
+                   ' West, the bidder, is under North's 10C: East follows suit with 2C, not AD.
+                   Assert.Equal(1S, CardPlayedBy(False, Players.West, {1, 26}, 4, 7, 9))
+                   ' West's 8C is on top after North's discard: East stays under it.
+                   Assert.Equal(5S, CardPlayedBy(False, Players.West, {5, 11}, 4, 7, 14))
+                   ' North's 8C is on top after West's discard: East stays under it.
+                   Assert.Equal(5S, CardPlayedBy(False, Players.North, {5, 11}, 4, 15, 7))
                End Sub)
     End Sub
 

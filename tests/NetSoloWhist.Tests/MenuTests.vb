@@ -42,12 +42,13 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub ClosingAsksAndNoKeepsTheTableOpen()
+    Public Sub ClosingOrExitAsksAndNoKeepsTheTableOpen()
         Ui.Run(Sub()
                    ShowTable()
                    Using S As New Seat With {.Answer = "No"}
                        TheTable().Close()
-                       Assert.Equal({"Confirm closure"}, S.Captions)
+                       TheTable().ExitToolStripMenuItem1.PerformClick()
+                       Assert.Equal({"Confirm closure", "Confirm closure"}, S.Captions)
                    End Using
                    Assert.True(TheTable().Visible)
                End Sub)
