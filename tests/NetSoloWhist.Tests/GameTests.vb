@@ -184,10 +184,11 @@ Public Class GameTests
         Trumps = If(Win, Suits.Hearts, Suits.NoSuit)
         PlayerToStart = Players.South
         PlayingFirst = Players.South : PlayingSecond = Players.West : PlayingThird = Players.North : PlayingFourth = Players.East
-        Dim Slots() As Short = {-1, -1, -1, -1}
-        Array.Copy(Trick.Select(Function(c) CShort(c)).ToArray(), Slots, Trick.Length)
-        FirstCard = Slots(0) : SecondCard = Slots(1) : ThirdCard = Slots(2) : FourthCard = -1
-        If TheBidder < Trick.Length Then BiddersCard = Slots(TheBidder)
+        FirstCard = Trick(0)
+        SecondCard = If(Trick.Length > 1, Trick(1), -1)
+        ThirdCard = If(Trick.Length > 2, Trick(2), -1)
+        FourthCard = -1
+        If TheBidder < Trick.Length Then BiddersCard = Trick(TheBidder)
         If Win Then PlayCardWin(Who, CByte(Trick.Length + 1)) Else PlayCardLose(Who, CByte(Trick.Length + 1))
         Return Choose(Trick.Length + 1, FirstCard, SecondCard, ThirdCard, FourthCard)
     End Function
