@@ -30,7 +30,7 @@ Partial Class FrmPlayerBidding
         Me.RBHearts = New System.Windows.Forms.RadioButton()
         Me.RBClubs = New System.Windows.Forms.RadioButton()
         Me.RBDiamonds = New System.Windows.Forms.RadioButton()
-        Me.BtbMakeBid = New System.Windows.Forms.Button()
+        Me.BtnMakeBid = New System.Windows.Forms.Button()
         Me.RBAbunDeclared = New System.Windows.Forms.RadioButton()
         Me.RBMisereOvert = New System.Windows.Forms.RadioButton()
         Me.RBAbunTrumps = New System.Windows.Forms.RadioButton()
@@ -49,7 +49,7 @@ Partial Class FrmPlayerBidding
         '
         Me.BidBox.BackColor = System.Drawing.Color.Navy
         Me.BidBox.Controls.Add(Me.BoxSuits)
-        Me.BidBox.Controls.Add(Me.BtbMakeBid)
+        Me.BidBox.Controls.Add(Me.BtnMakeBid)
         Me.BidBox.Controls.Add(Me.RBAbunDeclared)
         Me.BidBox.Controls.Add(Me.RBMisereOvert)
         Me.BidBox.Controls.Add(Me.RBAbunTrumps)
@@ -150,16 +150,16 @@ Partial Class FrmPlayerBidding
         Me.RBDiamonds.Text = "DIAMONDS"
         Me.RBDiamonds.UseVisualStyleBackColor = False
         '
-        'BtbMakeBid
+        'BtnMakeBid
         '
-        Me.BtbMakeBid.BackColor = System.Drawing.Color.Lime
-        Me.BtbMakeBid.ForeColor = System.Drawing.Color.Black
-        Me.BtbMakeBid.Location = New System.Drawing.Point(171, 291)
-        Me.BtbMakeBid.Name = "BtbMakeBid"
-        Me.BtbMakeBid.Size = New System.Drawing.Size(107, 27)
-        Me.BtbMakeBid.TabIndex = 229
-        Me.BtbMakeBid.Text = "&Make Bid"
-        Me.BtbMakeBid.UseVisualStyleBackColor = False
+        Me.BtnMakeBid.BackColor = System.Drawing.Color.Lime
+        Me.BtnMakeBid.ForeColor = System.Drawing.Color.Black
+        Me.BtnMakeBid.Location = New System.Drawing.Point(171, 291)
+        Me.BtnMakeBid.Name = "BtnMakeBid"
+        Me.BtnMakeBid.Size = New System.Drawing.Size(107, 27)
+        Me.BtnMakeBid.TabIndex = 229
+        Me.BtnMakeBid.Text = "&Make Bid"
+        Me.BtnMakeBid.UseVisualStyleBackColor = False
         '
         'RBAbunDeclared
         '
@@ -311,7 +311,7 @@ Partial Class FrmPlayerBidding
 
     End Sub
     Friend WithEvents BidBox As System.Windows.Forms.GroupBox
-    Friend WithEvents BtbMakeBid As System.Windows.Forms.Button
+    Friend WithEvents BtnMakeBid As System.Windows.Forms.Button
     Friend WithEvents RBAbunDeclared As System.Windows.Forms.RadioButton
     Friend WithEvents RBMisereOvert As System.Windows.Forms.RadioButton
     Friend WithEvents RBAbunTrumps As System.Windows.Forms.RadioButton

@@ -1,4 +1,3 @@
-Imports NetSoloWhist.Modbids
 ''' <summary>
 ''' Bidding dialog for the human player, South, who is index 0 in the bid flag arrays; indexes 1, 2
 ''' and 3 are West, North and East, matching the names in MsgBidAlreadyMade. The form has no control
@@ -111,7 +110,7 @@ Public Class FrmPlayerBidding
     ''' never stand. Otherwise it records South as bidder and withdraws every lower rival bid.
     ''' Example: choosing Misère is refused if North holds Misère, but West's Solo is removed.
     ''' </summary>
-    Private Sub BtbMakeBid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtbMakeBid.Click
+    Private Sub BtnMakeBid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnMakeBid.Click
 
 
         ' Passing sets Pass(0) only. BidMade(0) and any earlier bid flags for South are left as
@@ -173,8 +172,6 @@ Public Class FrmPlayerBidding
             ' The withdrawal runs only if at least one rival holds that lower bid.
             If SoloBid(1) = True Or SoloBid(2) = True Or SoloBid(3) = True Then RemoveSoloBid()
             Me.Close()
-            Table.Show()
-            Table.BringToFront()
             Table.Show()
             Table.BringToFront()
             Table.LblSname.Text = " " & My.Settings.Sname & " Bid Made."
@@ -319,7 +316,7 @@ Public Class FrmPlayerBidding
     ''' Reached only after an Abundance Open bid, since BoxSuits starts hidden and only that branch
     ''' shows it.
     ''' </summary>
-    Private Sub BtnSuitChosen_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSuitChosen.Click
+    Private Sub BtnSuitChosen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSuitChosen.Click
         With Table
 
             If RBDiamonds.Checked = True Then
@@ -348,7 +345,6 @@ Public Class FrmPlayerBidding
             BoxSuits.Visible = False
             Me.Close()
 
-            Table.BringToFront()
             Table.BringToFront()
             Table.Update()
             ActionCompleted = True

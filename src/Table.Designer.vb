@@ -34,7 +34,7 @@ Partial Class Table
         Me.EnterYourNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.EnterWestNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.EnterNorthNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.EnterSouthNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.EnterEastNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatisticsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AboutToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.NewGameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -115,7 +115,7 @@ Partial Class Table
         '
         'OptionsToolStripMenuItem
         '
-        Me.OptionsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.EnterYourNameToolStripMenuItem, Me.EnterWestNameToolStripMenuItem, Me.EnterNorthNameToolStripMenuItem, Me.EnterSouthNameToolStripMenuItem})
+        Me.OptionsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.EnterYourNameToolStripMenuItem, Me.EnterWestNameToolStripMenuItem, Me.EnterNorthNameToolStripMenuItem, Me.EnterEastNameToolStripMenuItem})
         Me.OptionsToolStripMenuItem.Name = "OptionsToolStripMenuItem"
         Me.OptionsToolStripMenuItem.Size = New System.Drawing.Size(100, 20)
         Me.OptionsToolStripMenuItem.Text = "Change Names"
@@ -143,11 +143,11 @@ Partial Class Table
         Me.EnterNorthNameToolStripMenuItem.Size = New System.Drawing.Size(170, 22)
         Me.EnterNorthNameToolStripMenuItem.Text = "Enter North Name"
         '
-        'EnterSouthNameToolStripMenuItem
+        'EnterEastNameToolStripMenuItem
         '
-        Me.EnterSouthNameToolStripMenuItem.Name = "EnterSouthNameToolStripMenuItem"
-        Me.EnterSouthNameToolStripMenuItem.Size = New System.Drawing.Size(170, 22)
-        Me.EnterSouthNameToolStripMenuItem.Text = "Enter East Name"
+        Me.EnterEastNameToolStripMenuItem.Name = "EnterEastNameToolStripMenuItem"
+        Me.EnterEastNameToolStripMenuItem.Size = New System.Drawing.Size(170, 22)
+        Me.EnterEastNameToolStripMenuItem.Text = "Enter East Name"
         '
         'StatisticsToolStripMenuItem
         '
@@ -590,7 +590,7 @@ Partial Class Table
     Friend WithEvents EnterYourNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EnterWestNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EnterNorthNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EnterSouthNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnterEastNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TimerSouth As System.Windows.Forms.Timer
     Friend WithEvents LblDummy As System.Windows.Forms.Label
     Friend WithEvents TimerWest As System.Windows.Forms.Timer

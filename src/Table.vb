@@ -59,7 +59,7 @@ Public Class Table
     ''' </summary>
     Private Sub MoveCardEast(ByVal Num As Byte)
         'card is dealt out to the players 
-        DelayMS = 5.0
+        DelayMS = 5
         Select Case Num
             Case 3
                 Dim V As Short
@@ -256,7 +256,7 @@ Public Class Table
     Private Sub MoveCardNorth(Num As Byte)
 
         'card is dealt out to the players 
-        DelayMS = 5.0
+        DelayMS = 5
         Select Case Num
             Case 3
 
@@ -391,11 +391,9 @@ Public Class Table
         'gets individual card
 
         Dim V As Integer
-        Dim WC As Integer
         Dim Result As Boolean = False
 DoItAgain:
         If Not Result Then
-            WC = RandomNumber(52, 1)
             ' Rnd returns a value from 0 up to but not including 1, so Rnd() * 52 stays below 52,
             ' and CInt rounds it to the nearest whole number, giving 0 to 52. 0 is not a card
             ' index and is rejected, as is any card already dealt out of the deck.
@@ -429,7 +427,7 @@ DoItAgain:
     ''' </summary>
     Private Sub MoveCardWest(Num As Byte)
         'card is dealt out to the players 
-        DelayMS = 5.0
+        DelayMS = 5
 
         Select Case Num
             Case 3
@@ -602,7 +600,7 @@ DoItAgain:
     ''' </summary>
     Private Sub MoveCardSouth(Num As Byte)
         'card is dealt out to the players 
-        DelayMS = 5.0
+        DelayMS = 5
         Select Case Num
             Case 3
                 Dim V As Short
@@ -960,7 +958,6 @@ DoItAgain:
 
                 TheCards(SecondCard).Visible = False
                 SortHandS()
-                SortHandS()
                 LblInfo.Text = ""
                 PlayEm(Players.South, 2)
                 ActionCompleted = True
@@ -1051,11 +1048,11 @@ DoItAgain:
         My.Settings.Save()
         PrintUnits()
     End Sub
-    Private Sub EnterSouthNameToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles EnterSouthNameToolStripMenuItem.Click
-        Dim Sn As String
+    Private Sub EnterEastNameToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles EnterEastNameToolStripMenuItem.Click
+        Dim En As String
         Dim Prompt As String = "Please enter East name"
-        Sn = InputBox(Prompt)
-        My.Settings.Ename = Sn
+        En = InputBox(Prompt)
+        My.Settings.Ename = En
         My.Settings.Save()
         PrintUnits()
     End Sub
@@ -1094,7 +1091,7 @@ DoItAgain:
         End If
         PlayTheGame()
     End Sub
-    Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles TimerSouth.Tick
+    Private Sub TimerSouth_Tick(sender As System.Object, e As System.EventArgs) Handles TimerSouth.Tick
         LblDummy.Left = 383
         LblDummy.Top = 255
         LblDummy.Visible = True

@@ -132,7 +132,7 @@ Friend Class Seat
                 Else
                     Bidding().RBPass.Checked = True
                 End If
-                Bidding().BtbMakeBid.PerformClick()
+                Bidding().BtnMakeBid.PerformClick()
             Else
                 BidTried = False
             End If
