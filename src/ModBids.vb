@@ -185,14 +185,14 @@ Module ModBids
         Dim BotsSpades As Boolean = False
         ' clubs
         For x = 1 To 13
-            If ModVars.Cards(x).Position = Who Then clubs += CByte(1)
+            If ModVars.Cards(x).Position = Who Then clubs += 1
         Next
         If clubs = 0 Then BotsClubs = True
         If BotsClubs = False Then
             For x = 13 To 1 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If clubs = 1 Then
-                        If ModVars.Cards(x).Value >= 4 Then
+                        If ModVars.Cards(x).Value >= ValueForPlaying.Four Then
                             BotsClubs = False
                         Else
                             BotsClubs = True
@@ -206,7 +206,7 @@ Module ModBids
             For x = 13 To 1 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If clubs = 2 Then
-                        If ModVars.Cards(x).Value > 5 Then
+                        If ModVars.Cards(x).Value > ValueForPlaying.Five Then
                             BotsClubs = False
                         Else
                             BotsClubs = True
@@ -220,7 +220,7 @@ Module ModBids
             For x = 13 To 1 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If clubs = 3 Or clubs = 4 Then
-                        If ModVars.Cards(x).Value > 6 Then
+                        If ModVars.Cards(x).Value > ValueForPlaying.Six Then
                             BotsClubs = False
                         Else
                             BotsClubs = True
@@ -234,7 +234,7 @@ Module ModBids
             For x = 13 To 1 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If clubs >= 7 Then
-                        If ModVars.Cards(x).Value > 8 Then
+                        If ModVars.Cards(x).Value > ValueForPlaying.Eight Then
                             BotsClubs = False
                         Else
                             BotsClubs = True
@@ -248,7 +248,7 @@ Module ModBids
             For x = 13 To 1 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If clubs >= 9 Then
-                        If ModVars.Cards(x).Value > 9 Then
+                        If ModVars.Cards(x).Value > ValueForPlaying.Nine Then
                             BotsClubs = False
                         Else
                             BotsClubs = True
@@ -260,14 +260,14 @@ Module ModBids
         End If
         ' diamonds
         For x = 14 To 26
-            If ModVars.Cards(x).Position = Who Then diamonds += CByte(1)
+            If ModVars.Cards(x).Position = Who Then diamonds += 1
         Next
         If diamonds = 0 Then BotsDiamonds = True
         If BotsDiamonds = False Then
             For x = 26 To 14 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If diamonds = 1 Then
-                        If ModVars.Cards(x).Value >= 3 Then
+                        If ModVars.Cards(x).Value >= ValueForPlaying.Three Then
                             BotsDiamonds = False
                         Else
                             BotsDiamonds = True
@@ -281,7 +281,7 @@ Module ModBids
             For x = 26 To 14 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If diamonds = 2 Then
-                        If ModVars.Cards(x).Value > 5 Then
+                        If ModVars.Cards(x).Value > ValueForPlaying.Five Then
                             BotsDiamonds = False
                         Else
                             BotsDiamonds = True
@@ -295,7 +295,7 @@ Module ModBids
             For x = 26 To 14 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If diamonds = 3 Or diamonds = 4 Then
-                        If ModVars.Cards(x).Value > 6 Then
+                        If ModVars.Cards(x).Value > ValueForPlaying.Six Then
                             BotsDiamonds = False
                         Else
                             BotsDiamonds = True
@@ -309,7 +309,7 @@ Module ModBids
             For x = 26 To 14 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If diamonds >= 7 Then
-                        If ModVars.Cards(x).Value > 8 Then
+                        If ModVars.Cards(x).Value > ValueForPlaying.Eight Then
                             BotsDiamonds = False
                         Else
                             BotsDiamonds = True
@@ -323,7 +323,7 @@ Module ModBids
             For x = 26 To 14 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If diamonds >= 9 Then
-                        If ModVars.Cards(x).Value > 9 Then
+                        If ModVars.Cards(x).Value > ValueForPlaying.Nine Then
                             BotsDiamonds = False
                         Else
                             BotsDiamonds = True
@@ -335,7 +335,7 @@ Module ModBids
         End If
         ' hearts
         For x = 27 To 39
-            If ModVars.Cards(x).Position = Who Then Hearts += CByte(1)
+            If ModVars.Cards(x).Position = Who Then Hearts += 1
         Next
         If Hearts = 0 Then BotsHearts = True
         ' This block and the checks after it flag the suit only if every card held is at or below
@@ -344,7 +344,7 @@ Module ModBids
             For x = 39 To 27 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If Hearts = 1 Then
-                        If ModVars.Cards(x).Value <= 4 Then
+                        If ModVars.Cards(x).Value <= ValueForPlaying.Four Then
                             BotsHearts = True
                         Else
                             BotsHearts = False
@@ -358,7 +358,7 @@ Module ModBids
             For x = 39 To 27 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If Hearts = 2 Then
-                        If ModVars.Cards(x).Value <= 5 Then
+                        If ModVars.Cards(x).Value <= ValueForPlaying.Five Then
                             BotsHearts = True
                         Else
                             BotsHearts = False
@@ -372,7 +372,7 @@ Module ModBids
             For x = 39 To 27 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If Hearts = 3 Or Hearts = 4 Then
-                        If ModVars.Cards(x).Value <= 6 Then
+                        If ModVars.Cards(x).Value <= ValueForPlaying.Six Then
                             BotsHearts = True
                         Else
                             BotsHearts = False
@@ -386,7 +386,7 @@ Module ModBids
             For x = 39 To 27 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If Hearts >= 7 Then
-                        If ModVars.Cards(x).Value <= 7 Then
+                        If ModVars.Cards(x).Value <= ValueForPlaying.Seven Then
                             BotsHearts = True
                         Else
                             BotsHearts = False
@@ -400,7 +400,7 @@ Module ModBids
             For x = 39 To 27 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If Hearts >= 10 Then
-                        If ModVars.Cards(x).Value <= 10 Then
+                        If ModVars.Cards(x).Value <= ValueForPlaying.Ten Then
                             BotsHearts = True
                         Else
                             BotsHearts = False
@@ -412,7 +412,7 @@ Module ModBids
         End If
         ' spades
         For x = 40 To 52
-            If ModVars.Cards(x).Position = Who Then Spades += CByte(1)
+            If ModVars.Cards(x).Position = Who Then Spades += 1
         Next
         If Spades = 0 Then BotsSpades = True
         ' Same rule as the block above: every card must be at or below the threshold, and one card
@@ -421,7 +421,7 @@ Module ModBids
             For x = 52 To 40 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If Spades = 1 Then
-                        If ModVars.Cards(x).Value <= 4 Then
+                        If ModVars.Cards(x).Value <= ValueForPlaying.Four Then
                             BotsSpades = True
                         Else
                             BotsSpades = False
@@ -435,7 +435,7 @@ Module ModBids
             For x = 52 To 40 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If Spades = 2 Then
-                        If ModVars.Cards(x).Value <= 5 Then
+                        If ModVars.Cards(x).Value <= ValueForPlaying.Five Then
                             BotsSpades = True
                         Else
                             BotsSpades = False
@@ -449,7 +449,7 @@ Module ModBids
             For x = 52 To 40 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If Spades = 3 Or Spades = 4 Then
-                        If ModVars.Cards(x).Value <= 6 Then
+                        If ModVars.Cards(x).Value <= ValueForPlaying.Six Then
                             BotsSpades = True
                         Else
                             BotsSpades = False
@@ -463,7 +463,7 @@ Module ModBids
             For x = 52 To 40 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If Spades >= 7 Then
-                        If ModVars.Cards(x).Value <= 7 Then
+                        If ModVars.Cards(x).Value <= ValueForPlaying.Seven Then
                             BotsSpades = True
                         Else
                             BotsSpades = False
@@ -477,7 +477,7 @@ Module ModBids
             For x = 52 To 40 Step -1
                 If ModVars.Cards(x).Position = Who Then
                     If Spades >= 10 Then
-                        If ModVars.Cards(x).Value <= 10 Then
+                        If ModVars.Cards(x).Value <= ValueForPlaying.Ten Then
                             BotsSpades = True
                         Else
                             BotsSpades = False
@@ -506,25 +506,25 @@ Module ModBids
 
         For x = 1 To 52
             If ModVars.Cards(x).Position = WhichBot Then
-                If ModVars.Cards(x).TheSuit = Suits.Diamonds Then DiamondWidth += CByte(1)
+                If ModVars.Cards(x).TheSuit = Suits.Diamonds Then DiamondWidth += 1
             End If
         Next
 
         For x = 1 To 52
             If ModVars.Cards(x).Position = WhichBot Then
-                If ModVars.Cards(x).TheSuit = Suits.Clubs Then ClubWidth += CByte(1)
+                If ModVars.Cards(x).TheSuit = Suits.Clubs Then ClubWidth += 1
             End If
         Next
 
         For x = 1 To 52
             If ModVars.Cards(x).Position = WhichBot Then
-                If ModVars.Cards(x).TheSuit = Suits.Spades Then SpadeWidth += CByte(1)
+                If ModVars.Cards(x).TheSuit = Suits.Spades Then SpadeWidth += 1
             End If
         Next
 
         For x = 1 To 52
             If ModVars.Cards(x).Position = WhichBot Then
-                If ModVars.Cards(x).TheSuit = Suits.Hearts Then HeartWidth += CByte(1)
+                If ModVars.Cards(x).TheSuit = Suits.Hearts Then HeartWidth += 1
             End If
         Next
 
@@ -558,19 +558,19 @@ Module ModBids
         ' These counts go by blocks of 13 card indices. The short-suit and length bonuses below
         ' read them.
         For x = 1 To 13
-            If ModVars.Cards(x).Position = WhichBot Then CountDiamonds += CByte(1)
+            If ModVars.Cards(x).Position = WhichBot Then CountDiamonds += 1
         Next
 
         For x = 14 To 26
-            If ModVars.Cards(x).Position = WhichBot Then CountClubs += CByte(1)
+            If ModVars.Cards(x).Position = WhichBot Then CountClubs += 1
         Next
 
         For x = 27 To 39
-            If ModVars.Cards(x).Position = WhichBot Then CountHearts += CByte(1)
+            If ModVars.Cards(x).Position = WhichBot Then CountHearts += 1
         Next
 
         For x = 40 To 52
-            If ModVars.Cards(x).Position = WhichBot Then CountSpades += CByte(1)
+            If ModVars.Cards(x).Position = WhichBot Then CountSpades += 1
         Next
 
         For x = 1 To 52
@@ -622,10 +622,10 @@ Module ModBids
         If WhichSuit <> Suits.Spades Then If CountSpades <= 1 Then BidTotal += 1S
 
         ' save one void bonus
-        If WhichSuit <> Suits.Diamonds Then If CountDiamonds = 2 Then BidTotal = CShort(CDbl(BidTotal) + 0.5)
-        If WhichSuit <> Suits.Clubs Then If CountClubs = 2 Then BidTotal = CShort(CDbl(BidTotal) + 0.5)
-        If WhichSuit <> Suits.Hearts Then If CountHearts = 2 Then BidTotal = CShort(CDbl(BidTotal) + 0.5)
-        If WhichSuit <> Suits.Spades Then If CountSpades = 2 Then BidTotal = CShort(CDbl(BidTotal) + 0.5)
+        If WhichSuit <> Suits.Diamonds Then If CountDiamonds = 2 Then BidTotal = BidTotal + 0.5
+        If WhichSuit <> Suits.Clubs Then If CountClubs = 2 Then BidTotal = BidTotal + 0.5
+        If WhichSuit <> Suits.Hearts Then If CountHearts = 2 Then BidTotal = BidTotal + 0.5
+        If WhichSuit <> Suits.Spades Then If CountSpades = 2 Then BidTotal = BidTotal + 0.5
 
         ' queen bonus
         If WhichSuit <> Suits.Diamonds Then
@@ -635,7 +635,7 @@ Module ModBids
                         ' This half point uses the same rounding as the doubleton bonus, so it
                         ' counts only when the running total is odd at that moment. Reordering the
                         ' bonus steps can change the result.
-                        If CountDiamonds <= 3 Then BidTotal = CShort(CDbl(BidTotal) + 0.5)
+                        If CountDiamonds <= 3 Then BidTotal = BidTotal + 0.5
                     End If
                 End If
             Next
@@ -644,7 +644,7 @@ Module ModBids
             For x = 14 To 26
                 If ModVars.Cards(x).Position = WhichBot Then
                     If ModVars.Cards(x).Value = ValueForPlaying.Queen Then
-                        If CountClubs <= 3 Then BidTotal = CShort(CDbl(BidTotal) + 0.5)
+                        If CountClubs <= 3 Then BidTotal = BidTotal + 0.5
                     End If
                 End If
             Next
@@ -653,7 +653,7 @@ Module ModBids
             For x = 27 To 39
                 If ModVars.Cards(x).Position = WhichBot Then
                     If ModVars.Cards(x).Value = ValueForPlaying.Queen Then
-                        If CountHearts <= 3 Then BidTotal = CShort(CDbl(BidTotal) + 0.5)
+                        If CountHearts <= 3 Then BidTotal = BidTotal + 0.5
                     End If
                 End If
             Next
@@ -662,7 +662,7 @@ Module ModBids
             For x = 40 To 52
                 If ModVars.Cards(x).Position = WhichBot Then
                     If ModVars.Cards(x).Value = ValueForPlaying.Queen Then
-                        If CountSpades <= 3 Then BidTotal = CShort(CDbl(BidTotal) + 0.5)
+                        If CountSpades <= 3 Then BidTotal = BidTotal + 0.5
                     End If
                 End If
             Next
@@ -672,16 +672,16 @@ Module ModBids
         If WhichSuit = Suits.Diamonds Then
             ' Each trump beyond four adds a point, so seven trumps add 3. Four or fewer add
             ' nothing.
-            If CountDiamonds >= 4 Then BidTotal += CShort(CountDiamonds - 4)
+            If CountDiamonds >= 4 Then BidTotal += CountDiamonds - 4
         End If
         If WhichSuit = Suits.Clubs Then
-            If CountClubs >= 4 Then BidTotal += CShort(CountClubs - 4)
+            If CountClubs >= 4 Then BidTotal += CountClubs - 4
         End If
         If WhichSuit = Suits.Hearts Then
-            If CountHearts >= 4 Then BidTotal += CShort(CountHearts - 4)
+            If CountHearts >= 4 Then BidTotal += CountHearts - 4
         End If
         If WhichSuit = Suits.Spades Then
-            If CountSpades >= 4 Then BidTotal += CShort(CountSpades - 4)
+            If CountSpades >= 4 Then BidTotal += CountSpades - 4
         End If
 
         Return BidTotal
@@ -835,51 +835,51 @@ Module ModBids
     Private Function BotsBidsNT(ByVal WhichBot As Players) As Short
 
         Dim x As Integer
-        Dim WestBidsNT As Byte = 0
-        Dim NorthBidsNT As Byte = 0
-        Dim EastBidsNT As Byte = 0
-        Dim SouthBidsNT As Byte = 0
+        Dim ClubsRun As Byte = 0
+        Dim DiamondsRun As Byte = 0
+        Dim HeartsRun As Byte = 0
+        Dim SpadesRun As Byte = 0
 
         For x = 13 To 1 Step -1 'clubs
             If ModVars.Cards(x).Position = WhichBot Then
                 If ModVars.Cards(x).Value = ValueForPlaying.Ace Then
-                    WestBidsNT += CByte(1)
+                    ClubsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.King Then
-                    If WestBidsNT = 1 Then WestBidsNT += 1S
+                    If ClubsRun = 1 Then ClubsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Queen Then
-                    If WestBidsNT = 2 Then WestBidsNT += 1S
+                    If ClubsRun = 2 Then ClubsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Jack Then
-                    If WestBidsNT = 3 Then WestBidsNT += 1S
+                    If ClubsRun = 3 Then ClubsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Ten Then
-                    If WestBidsNT = 4 Then WestBidsNT += 1S
+                    If ClubsRun = 4 Then ClubsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Nine Then
-                    If WestBidsNT = 5 Then WestBidsNT += 1S
+                    If ClubsRun = 5 Then ClubsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Eight Then
-                    If WestBidsNT = 6 Then WestBidsNT += 1S
+                    If ClubsRun = 6 Then ClubsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Seven Then
-                    If WestBidsNT = 7 Then WestBidsNT += 1S
+                    If ClubsRun = 7 Then ClubsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Six Then
-                    If WestBidsNT = 8 Then WestBidsNT += 1S
+                    If ClubsRun = 8 Then ClubsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Five Then
-                    If WestBidsNT = 9 Then WestBidsNT += 1S
+                    If ClubsRun = 9 Then ClubsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Four Then
-                    If WestBidsNT = 10 Then WestBidsNT += 1S
+                    If ClubsRun = 10 Then ClubsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Three Then
-                    If WestBidsNT = 11 Then WestBidsNT += 1S
+                    If ClubsRun = 11 Then ClubsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Two Then
-                    If WestBidsNT = 12 Then WestBidsNT += 1S
+                    If ClubsRun = 12 Then ClubsRun += 1
 
                 End If
             End If
@@ -888,43 +888,43 @@ Module ModBids
         For x = 26 To 14 Step -1 'diamonds
             If ModVars.Cards(x).Position = WhichBot Then
                 If ModVars.Cards(x).Value = ValueForPlaying.Ace Then
-                    NorthBidsNT += CByte(1)
+                    DiamondsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.King Then
-                    If NorthBidsNT = 1 Then NorthBidsNT += 1S
+                    If DiamondsRun = 1 Then DiamondsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Queen Then
-                    If NorthBidsNT = 2 Then NorthBidsNT += 1S
+                    If DiamondsRun = 2 Then DiamondsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Jack Then
-                    If NorthBidsNT = 3 Then NorthBidsNT += 1S
+                    If DiamondsRun = 3 Then DiamondsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Ten Then
-                    If NorthBidsNT = 4 Then NorthBidsNT += 1S
+                    If DiamondsRun = 4 Then DiamondsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Nine Then
-                    If NorthBidsNT = 5 Then NorthBidsNT += 1S
+                    If DiamondsRun = 5 Then DiamondsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Eight Then
-                    If NorthBidsNT = 6 Then NorthBidsNT += 1S
+                    If DiamondsRun = 6 Then DiamondsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Seven Then
-                    If NorthBidsNT = 7 Then NorthBidsNT += 1S
+                    If DiamondsRun = 7 Then DiamondsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Six Then
-                    If NorthBidsNT = 8 Then NorthBidsNT += 1S
+                    If DiamondsRun = 8 Then DiamondsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Five Then
-                    If NorthBidsNT = 9 Then NorthBidsNT += 1S
+                    If DiamondsRun = 9 Then DiamondsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Four Then
-                    If NorthBidsNT = 10 Then NorthBidsNT += 1S
+                    If DiamondsRun = 10 Then DiamondsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Three Then
-                    If NorthBidsNT = 11 Then NorthBidsNT += 1S
+                    If DiamondsRun = 11 Then DiamondsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Two Then
-                    If NorthBidsNT = 12 Then NorthBidsNT += 1S
+                    If DiamondsRun = 12 Then DiamondsRun += 1
                 End If
             End If
         Next
@@ -932,43 +932,43 @@ Module ModBids
         For x = 39 To 27 Step -1 ' hearts
             If ModVars.Cards(x).Position = WhichBot Then
                 If ModVars.Cards(x).Value = ValueForPlaying.Ace Then
-                    EastBidsNT += CByte(1)
+                    HeartsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.King Then
-                    If EastBidsNT = 1 Then EastBidsNT += 1S
+                    If HeartsRun = 1 Then HeartsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Queen Then
-                    If EastBidsNT = 2 Then EastBidsNT += 1S
+                    If HeartsRun = 2 Then HeartsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Jack Then
-                    If EastBidsNT = 3 Then EastBidsNT += 1S
+                    If HeartsRun = 3 Then HeartsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Ten Then
-                    If EastBidsNT = 4 Then EastBidsNT += 1S
+                    If HeartsRun = 4 Then HeartsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Nine Then
-                    If EastBidsNT = 5 Then EastBidsNT += 1S
+                    If HeartsRun = 5 Then HeartsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Eight Then
-                    If EastBidsNT = 6 Then EastBidsNT += 1S
+                    If HeartsRun = 6 Then HeartsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Seven Then
-                    If EastBidsNT = 7 Then EastBidsNT += 1S
+                    If HeartsRun = 7 Then HeartsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Six Then
-                    If EastBidsNT = 8 Then EastBidsNT += 1S
+                    If HeartsRun = 8 Then HeartsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Five Then
-                    If EastBidsNT = 9 Then EastBidsNT += 1S
+                    If HeartsRun = 9 Then HeartsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Four Then
-                    If EastBidsNT = 10 Then EastBidsNT += 1S
+                    If HeartsRun = 10 Then HeartsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Three Then
-                    If EastBidsNT = 11 Then EastBidsNT += 1S
+                    If HeartsRun = 11 Then HeartsRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Two Then
-                    If EastBidsNT = 12 Then EastBidsNT += 1S
+                    If HeartsRun = 12 Then HeartsRun += 1
 
                 End If
             End If
@@ -977,52 +977,50 @@ Module ModBids
         For x = 52 To 40 Step -1 ' spades
             If ModVars.Cards(x).Position = WhichBot Then
                 If ModVars.Cards(x).Value = ValueForPlaying.Ace Then
-                    SouthBidsNT += CByte(1)
+                    SpadesRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.King Then
-                    If SouthBidsNT = 1 Then SouthBidsNT += 1S
+                    If SpadesRun = 1 Then SpadesRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Queen Then
-                    If SouthBidsNT = 2 Then SouthBidsNT += 1S
+                    If SpadesRun = 2 Then SpadesRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Jack Then
-                    If SouthBidsNT = 3 Then SouthBidsNT += 1S
+                    If SpadesRun = 3 Then SpadesRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Ten Then
-                    If SouthBidsNT = 4 Then SouthBidsNT += 1S
+                    If SpadesRun = 4 Then SpadesRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Nine Then
-                    If SouthBidsNT = 5 Then SouthBidsNT += 1S
+                    If SpadesRun = 5 Then SpadesRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Eight Then
-                    If SouthBidsNT = 6 Then SouthBidsNT += 1S
+                    If SpadesRun = 6 Then SpadesRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Seven Then
-                    If SouthBidsNT = 7 Then SouthBidsNT += 1S
+                    If SpadesRun = 7 Then SpadesRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Six Then
-                    If SouthBidsNT = 8 Then SouthBidsNT += 1S
+                    If SpadesRun = 8 Then SpadesRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Five Then
-                    If SouthBidsNT = 9 Then SouthBidsNT += 1S
+                    If SpadesRun = 9 Then SpadesRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Four Then
-                    If SouthBidsNT = 10 Then SouthBidsNT += 1S
+                    If SpadesRun = 10 Then SpadesRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Three Then
-                    If SouthBidsNT = 11 Then SouthBidsNT += 1S
+                    If SpadesRun = 11 Then SpadesRun += 1
 
                 ElseIf ModVars.Cards(x).Value = ValueForPlaying.Two Then
-                    If SouthBidsNT = 12 Then SouthBidsNT += 1S
+                    If SpadesRun = 12 Then SpadesRun += 1
 
                 End If
             End If
         Next
 
         ' Each block counts at most 13 and the hand holds 13 cards, so the sum fits in a Byte.
-        Dim EachTotal As Byte = CByte(((WestBidsNT + NorthBidsNT) + EastBidsNT) + SouthBidsNT)
-
-        Return EachTotal
+        Return ClubsRun + DiamondsRun + HeartsRun + SpadesRun
 
     End Function
 
@@ -1041,7 +1039,7 @@ Module ModBids
         Dim totaltrump(3) As Byte ' Total Trumps
         Dim totalbigsuit(3) As Byte ' Total Big Suit
         Dim ntbids(3) As Byte ' nt bids
-        ntbids(WhichBot) = CByte(BotsBidsNT(WhichBot))
+        ntbids(WhichBot) = BotsBidsNT(WhichBot)
         ' A run total of nine or more is abundance declared, and it clears every lower bid. Only
         ' the first seat to reach it gets it.
         If ntbids(WhichBot) >= 9 Then
@@ -1060,7 +1058,7 @@ Module ModBids
         End If
         ' Scored in the current Trumps, which may be NoSuit. A total of eight or more is abundance
         ' trumps.
-        totaltrump(WhichBot) = CByte(BotsBid(WhichBot, ModVars.Trumps))
+        totaltrump(WhichBot) = BotsBid(WhichBot, ModVars.Trumps)
         If totaltrump(WhichBot) >= 8 Then
             If ModVars.AbundanceTrumps(0) = False And ModVars.AbundanceTrumps(1) = False And ModVars.AbundanceTrumps(2) = False And ModVars.AbundanceTrumps(3) = False Then
                 If ModVars.AbundanceDeclared(0) = False And ModVars.AbundanceDeclared(1) = False And ModVars.AbundanceDeclared(2) = False And ModVars.AbundanceDeclared(3) = False Then
@@ -1080,7 +1078,7 @@ Module ModBids
         End If
         biggestsuit = GetBiggestSuit(WhichBot)
         If Not biggestsuit = Suits.NoSuit Then
-            totalbigsuit(WhichBot) = CByte(BotsBid(WhichBot, biggestsuit))
+            totalbigsuit(WhichBot) = BotsBid(WhichBot, biggestsuit)
             ' A total above 8 means 9 or more. A hand with two longest suits never gets here,
             ' because GetBiggestSuit returned NoSuit.
             If totalbigsuit(WhichBot) > 8 Then 'Abundance open - 9 or more
@@ -1127,7 +1125,7 @@ Module ModBids
         End If
 
 
-        totaltrump(WhichBot) = CByte(BotsBid(WhichBot, ModVars.Trumps))
+        totaltrump(WhichBot) = BotsBid(WhichBot, ModVars.Trumps)
         ' Solo needs a total of exactly 5 or 6. Any other total reaching this point ends in a
         ' pass.
         If totaltrump(WhichBot) >= 5 And totaltrump(WhichBot) < 7 Then 'Solo
@@ -1423,10 +1421,10 @@ Module ModBids
         If ModVars.PlayerToStart = Players.South Then
             ' PlayCardWin picks its strategy by comparing the seat with these slots, so they must
             ' be set before any card is played.
-            ModVars.PlayingFirst = 0
-            ModVars.PlayingSecond = 1
-            ModVars.PlayingThird = 2
-            ModVars.PlayingFourth = 3
+            ModVars.PlayingFirst = Players.South
+            ModVars.PlayingSecond = Players.West
+            ModVars.PlayingThird = Players.North
+            ModVars.PlayingFourth = Players.East
             ' PlayersTurn is True only while waiting for South's card.
             ModVars.PlayersTurn = True
             Table.LblInfo.Text = My.Settings.Sname & " please click the card you wish to play."
@@ -1445,10 +1443,10 @@ Module ModBids
             ModPlayingGame.CheckWinnerOfTrick()
 
         ElseIf ModVars.PlayerToStart = Players.West Then
-            ModVars.PlayingFirst = 1
-            ModVars.PlayingSecond = 2
-            ModVars.PlayingThird = 3
-            ModVars.PlayingFourth = 0
+            ModVars.PlayingFirst = Players.West
+            ModVars.PlayingSecond = Players.North
+            ModVars.PlayingThird = Players.East
+            ModVars.PlayingFourth = Players.South
             If Win Then PlayCardWin(Players.West, 1) _
             Else PlayCardLose(Players.West, 1)
             If Win Then PlayCardWin(Players.North, 2) _
@@ -1466,10 +1464,10 @@ Module ModBids
 
 
         ElseIf ModVars.PlayerToStart = Players.North Then
-            ModVars.PlayingFirst = 2
-            ModVars.PlayingSecond = 3
-            ModVars.PlayingThird = 0
-            ModVars.PlayingFourth = 1
+            ModVars.PlayingFirst = Players.North
+            ModVars.PlayingSecond = Players.East
+            ModVars.PlayingThird = Players.South
+            ModVars.PlayingFourth = Players.West
             If Win Then PlayCardWin(Players.North, 1) _
            Else PlayCardLose(Players.North, 1)
             If Win Then PlayCardWin(Players.East, 2) _
@@ -1489,10 +1487,10 @@ Module ModBids
 
 
         ElseIf ModVars.PlayerToStart = Players.East Then
-            ModVars.PlayingFirst = 3
-            ModVars.PlayingSecond = 0
-            ModVars.PlayingThird = 1
-            ModVars.PlayingFourth = 2
+            ModVars.PlayingFirst = Players.East
+            ModVars.PlayingSecond = Players.South
+            ModVars.PlayingThird = Players.West
+            ModVars.PlayingFourth = Players.North
             If Win Then PlayCardWin(Players.East, 1) _
           Else PlayCardLose(Players.East, 1)
 

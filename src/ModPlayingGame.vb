@@ -100,7 +100,7 @@ Module ModPlayingGame
             End If
         Next
         Dim Winner As Players = CType((PlayerToStart + Place) Mod 4, Players)
-        TricksWon(Winner) += CByte(1)
+        TricksWon(Winner) += 1
         ' The goulash deal is over once a trick has been played.
         Goulash = False
         Table.LblInfo.Text = SeatName(Winner) & " wins the trick. Press Carry On."
