@@ -41,13 +41,6 @@ Module ModSratagies
                     Exit Sub
                 End If
             Next
-            For K = 0 To 3
-                If K = Trumps Then FirstCard = CanPlayQueen(Who, K)
-                If FirstCard > 0 Then
-                    PlayEm(Who, 1)
-                    Exit Sub
-                End If
-            Next
             For L = 0 To 3
                 If L = Trumps Then FirstCard = CanPlayJack(Who, L)
                 If FirstCard > 0 Then
@@ -290,19 +283,15 @@ Module ModSratagies
                 End If
                 ThirdCard = GetLowestCardSuit(WhichBot, Cards(FirstCard).TheSuit)
                 If ThirdCard > 0 Then
-                    If ThirdCard > 0 Then
-                        PlayEm(WhichBot, 3)
-                        Exit Sub
-                    End If
+                    PlayEm(WhichBot, 3)
+                    Exit Sub
                 End If
             End If
         End If
         ThirdCard = GetHighestCardHand(WhichBot)
         If ThirdCard > 0 Then
-            If ThirdCard > 0 Then
-                PlayEm(WhichBot, 3)
-                Exit Sub
-            End If
+            PlayEm(WhichBot, 3)
+            Exit Sub
         End If
         ' This is a last resort that scans downward, so the highest index held is played.
         For I = 52 To 1 Step -1
@@ -565,7 +554,7 @@ Module ModSratagies
                     Exit Sub
                 End If
             End If
-            If Bidder = PlayingThird AndAlso Cards(FirstCard).Value >= 9 Then
+            If Bidder = PlayingThird AndAlso Cards(FirstCard).Value >= ValueForPlaying.Nine Then
                 SecondCard = GetLowestCardSuit(Who, Cards(FirstCard).TheSuit)
                 If SecondCard > 0 Then
                     PlayEm(Who, 2)
@@ -577,7 +566,7 @@ Module ModSratagies
                 PlayEm(Who, 2)
                 Exit Sub
             End If
-            If Bidder = PlayingFourth AndAlso Cards(FirstCard).Value >= 9 Then
+            If Bidder = PlayingFourth AndAlso Cards(FirstCard).Value >= ValueForPlaying.Nine Then
                 SecondCard = GetLowestCardSuit(Who, Cards(FirstCard).TheSuit)
                 If SecondCard > 0 Then
                     PlayEm(Who, 2)
