@@ -1519,9 +1519,9 @@ Module ModBids
 
         If ModVars.PlayerToStart = Who Then
             If ModVars.PlayerToStart = ModVars.Bidder Then
-                ModSratagies.StrategyFirstCardDefender(Who)
+                ModSratagies.StrategyFirstCardWin(Who)
             Else
-                ModSratagies.StrategyFirstCardDefender(Who)
+                ModSratagies.StrategyFirstCardWin(Who)
             End If
         End If
 

@@ -7,7 +7,7 @@ Module ModSratagies
     ''' This routine picks a lead for a normal contract, for either the bidder or a defender. It
     ''' goes through the honours, then tens, then the lowest plain card, then the lowest card.
     ''' </summary>
-    Sub StrategyFirstCardDefender(ByVal Who As Players)
+    Sub StrategyFirstCardWin(ByVal Who As Players)
         Dim I As Byte
         Dim J As Byte
         Dim K As Byte
