@@ -556,7 +556,7 @@ Module ModCardFunctions
     ''' An ace is searched for first. After that the highest index of the suit is taken. A void suit
     ''' gives 0.
     ''' </summary>
-    Public Function GetHighestCardSuit(ByVal WhichBot As Players, ByVal WhichSuit As Suits)
+    Public Function GetHighestCardSuit(ByVal WhichBot As Players, ByVal WhichSuit As Suits) As Short
         For i As Integer = 1 To 52
             If Cards(i).Position = WhichBot AndAlso _
             Cards(i).TheSuit = WhichSuit AndAlso _

@@ -424,7 +424,7 @@ Module ModSratagies
                         Next
                     End If
                     ' Only one of the two tests above matched, so the bidder is already beaten.
-                    FourthCard = CShort(GetHighestCardSuit(WhichBot, Cards(FirstCard).TheSuit))
+                    FourthCard = GetHighestCardSuit(WhichBot, Cards(FirstCard).TheSuit)
                     If FourthCard > 0 Then
                         PlayEm(WhichBot, 4)
                         Exit Sub
@@ -468,7 +468,7 @@ Module ModSratagies
                     End If
                     ' This runs when neither test above matched, or when no card of the suit was
                     ' found.
-                    FourthCard = CShort(GetHighestCardSuit(WhichBot, Cards(FirstCard).TheSuit))
+                    FourthCard = GetHighestCardSuit(WhichBot, Cards(FirstCard).TheSuit)
                     If FourthCard > 0 Then
                         PlayEm(WhichBot, 4)
                         Exit Sub
