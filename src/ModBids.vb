@@ -1,18 +1,18 @@
 Module ModBids
 
     ''' <summary>
-    ''' Clears the solo bid of the first West, North or East seat that holds one, marks that seat
-    ''' passed and labels it beaten. Being marked passed makes the seat count in the all-pass test
-    ''' in Bids. Seat 0 gets no label and no Exit For, so its flags are cleared and the scan goes
-    ''' on.
+    ''' Clears the bid in Flags of the first West, North or East seat that holds one, marks that
+    ''' seat passed and labels it beaten. Being marked passed makes the seat count in the all-pass
+    ''' test in Bids. Seat 0 gets no label and no Exit For, so its flags are cleared and the scan
+    ''' goes on.
     ''' </summary>
-    Public Sub RemoveSoloBid()
+    Private Sub RemoveBid(ByVal Flags() As Boolean)
 
         Dim x As Byte
         For x = 0 To 3
-            If ModVars.BidMade(x) And ModVars.SoloBid(x) Then
+            If ModVars.BidMade(x) And Flags(x) Then
 
-                ModVars.SoloBid(x) = False
+                Flags(x) = False
                 ModVars.BidMade(x) = False
                 ModVars.Pass(x) = True
 
@@ -32,139 +32,45 @@ Module ModBids
     End Sub
 
     ''' <summary>
+    ''' Withdraws a rival solo bid, by the rule in RemoveBid.
+    ''' </summary>
+    Public Sub RemoveSoloBid()
+        RemoveBid(ModVars.SoloBid)
+    End Sub
+
+    ''' <summary>
     ''' Same rule as RemoveSoloBid, for abundance declared.
     ''' </summary>
     Public Sub RemoveADBid()
-
-        Dim x As Byte
-        For x = 0 To 3
-            If ModVars.BidMade(x) And ModVars.AbundanceDeclared(x) Then
-
-                ModVars.AbundanceDeclared(x) = False
-                ModVars.BidMade(x) = False
-                ModVars.Pass(x) = True
-
-                If x = 1 Then ' West
-                    Table.lblWname.Text = My.Settings.Wname & " 's Bid Beaten."
-                    Exit For
-                ElseIf x = 2 Then 'North
-                    Table.LbNName.Text = My.Settings.NName & " 's Bid Beaten."
-                    Exit For
-                ElseIf x = 3 Then 'East
-                    Table.LblEName.Text = My.Settings.Ename & " 's Bid Beaten."
-                    Exit For
-                End If
-            End If
-        Next
-
+        RemoveBid(ModVars.AbundanceDeclared)
     End Sub
 
     ''' <summary>
     ''' Same rule as RemoveSoloBid, for abundance open.
     ''' </summary>
     Public Sub RemoveAOBid()
-
-        Dim x As Byte
-        For x = 0 To 3
-            If ModVars.BidMade(x) And ModVars.AbundanceOpen(x) Then
-
-                ModVars.AbundanceOpen(x) = False
-                ModVars.BidMade(x) = False
-                ModVars.Pass(x) = True
-
-                If x = 1 Then ' West
-                    Table.lblWname.Text = My.Settings.Wname & " 's Bid Beaten."
-                    Exit For
-                ElseIf x = 2 Then 'North
-                    Table.LbNName.Text = My.Settings.NName & " 's Bid Beaten."
-                    Exit For
-                ElseIf x = 3 Then 'East
-                    Table.LblEName.Text = My.Settings.Ename & " 's Bid Beaten."
-                    Exit For
-                End If
-            End If
-        Next
+        RemoveBid(ModVars.AbundanceOpen)
     End Sub
 
     ''' <summary>
     ''' Same rule as RemoveSoloBid, for abundance trumps.
     ''' </summary>
     Public Sub RemoveATBid()
-
-        Dim x As Byte
-        For x = 0 To 3
-            If ModVars.BidMade(x) And ModVars.AbundanceTrumps(x) Then
-
-                ModVars.AbundanceTrumps(x) = False
-                ModVars.BidMade(x) = False
-                ModVars.Pass(x) = True
-
-                If x = 1 Then ' West
-                    Table.lblWname.Text = My.Settings.Wname & " 's Bid Beaten."
-                    Exit For
-                ElseIf x = 2 Then 'North
-                    Table.LbNName.Text = My.Settings.NName & " 's Bid Beaten."
-                    Exit For
-                ElseIf x = 3 Then 'East
-                    Table.LblEName.Text = My.Settings.Ename & " 's Bid Beaten."
-                    Exit For
-                End If
-            End If
-        Next
+        RemoveBid(ModVars.AbundanceTrumps)
     End Sub
 
     ''' <summary>
     ''' Same rule as RemoveSoloBid, for misère.
     ''' </summary>
     Public Sub RemoveMisereBid()
-
-        Dim x As Byte
-        For x = 0 To 3
-            If ModVars.BidMade(x) And ModVars.Misere(x) Then
-
-                ModVars.Misere(x) = False
-                ModVars.BidMade(x) = False
-                ModVars.Pass(x) = True
-
-                If x = 1 Then ' West
-                    Table.lblWname.Text = My.Settings.Wname & " 's Bid Beaten."
-                    Exit For
-                ElseIf x = 2 Then 'North
-                    Table.LbNName.Text = My.Settings.NName & " 's Bid Beaten."
-                    Exit For
-                ElseIf x = 3 Then 'East
-                    Table.LblEName.Text = My.Settings.Ename & " 's Bid Beaten."
-                    Exit For
-                End If
-            End If
-        Next
+        RemoveBid(ModVars.Misere)
     End Sub
 
     ''' <summary>
     ''' Same rule as RemoveSoloBid, for misère open.
     ''' </summary>
     Public Sub RemoveMOBid()
-
-        Dim x As Byte
-        For x = 0 To 3
-            If ModVars.BidMade(x) And ModVars.MisereOpen(x) Then
-
-                ModVars.MisereOpen(x) = False
-                ModVars.BidMade(x) = False
-                ModVars.Pass(x) = True
-
-                If x = 1 Then ' West
-                    Table.lblWname.Text = My.Settings.Wname & " 's Bid Beaten."
-                    Exit For
-                ElseIf x = 2 Then 'North
-                    Table.LbNName.Text = My.Settings.NName & " 's Bid Beaten."
-                    Exit For
-                ElseIf x = 3 Then 'East
-                    Table.LblEName.Text = My.Settings.Ename & " 's Bid Beaten."
-                    Exit For
-                End If
-            End If
-        Next
+        RemoveBid(ModVars.MisereOpen)
     End Sub
 
     ''' <summary>
