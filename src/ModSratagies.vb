@@ -609,7 +609,7 @@ Module ModSratagies
         If CheckHasSuit(Who, Cards(FirstCard).TheSuit) Then
             ' An ace of the led suit or of trumps already in the trick cannot be beaten in suit, so
             ' the bidder plays low.
-            If Cards(FirstCard).Value = ValueForPlaying.Ace Or (Cards(SecondCard).Value = ValueForPlaying.Ace And (Cards(SecondCard).TheSuit = Cards(FirstCard).TheSuit Or Cards(SecondCard).TheSuit = Trumps)) Then
+            If AceHolds(FirstCard) Or AceHolds(SecondCard) Then
                 ThirdCard = GetLowestCardSuit(Who, Cards(FirstCard).TheSuit)
                 If ThirdCard > 0 Then
                     PlayEm(Who, 3)
@@ -887,7 +887,7 @@ Module ModSratagies
         If CheckHasSuit(Who, Cards(FirstCard).TheSuit) Then
             ' An ace of the led suit or of trumps in the trick cannot be beaten in suit, so the
             ' bidder plays low.
-            If Cards(FirstCard).Value = ValueForPlaying.Ace Or (Cards(SecondCard).Value = ValueForPlaying.Ace And (Cards(SecondCard).TheSuit = Cards(FirstCard).TheSuit Or Cards(SecondCard).TheSuit = Trumps)) Or (Cards(ThirdCard).Value = ValueForPlaying.Ace And (Cards(ThirdCard).TheSuit = Cards(FirstCard).TheSuit Or Cards(ThirdCard).TheSuit = Trumps)) Then
+            If AceHolds(FirstCard) Or AceHolds(SecondCard) Or AceHolds(ThirdCard) Then
                 FourthCard = GetLowestCardSuit(Who, Cards(FirstCard).TheSuit)
                 If FourthCard > 0 Then
                     PlayEm(Who, 4)
@@ -1031,7 +1031,7 @@ Module ModSratagies
         If CheckHasSuit(Who, Cards(FirstCard).TheSuit) Then
             ' An ace of the led suit or of trumps in the trick cannot be beaten in suit, so the
             ' defender plays low.
-            If Cards(FirstCard).Value = ValueForPlaying.Ace Or (Cards(SecondCard).Value = ValueForPlaying.Ace And (Cards(SecondCard).TheSuit = Cards(FirstCard).TheSuit Or Cards(SecondCard).TheSuit = Trumps)) Or (Cards(ThirdCard).Value = ValueForPlaying.Ace And (Cards(ThirdCard).TheSuit = Cards(FirstCard).TheSuit Or Cards(ThirdCard).TheSuit = Trumps)) Then
+            If AceHolds(FirstCard) Or AceHolds(SecondCard) Or AceHolds(ThirdCard) Then
                 FourthCard = GetLowestCardSuit(Who, Cards(FirstCard).TheSuit)
                 If FourthCard > 0 Then
                     PlayEm(Who, 4)
@@ -1216,4 +1216,11 @@ Module ModSratagies
         ' This is reached only when the bidder's card matched none of the three played cards.
         MsgBox(" if you can read this then 4th player defending failed to find a card")
     End Sub
+    ''' <summary>
+    ''' True when the card in the trick is an ace of the led suit or of trumps, which no card of the
+    ''' led suit can beat. An ace discarded from another suit does not count.
+    ''' </summary>
+    Private Function AceHolds(ByVal C As Short) As Boolean
+        Return Cards(C).Value = ValueForPlaying.Ace And (Cards(C).TheSuit = Cards(FirstCard).TheSuit Or Cards(C).TheSuit = Trumps)
+    End Function
 End Module
